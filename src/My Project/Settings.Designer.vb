@@ -16,6 +16,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono writes a setting still at its default as an empty value, so FileMask would come
+        ''' back empty. Setting each value again has it written as it is.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each V As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                V.PropertyValue = V.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("*.*")> _
         Public Property FileMask() As String
