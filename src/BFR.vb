@@ -798,7 +798,7 @@ Public Class BFR
                 If Val(txtRanExtn.Text) < 1 And optRanExtn.Checked = False Then
                     St = """Extension"" Size cannot be zero or negative."
                     PopMessage(St, "Random Rule Argument Error")
-                    txtRanRoot.Select()
+                    txtRanExtn.Select()
                     Exit Sub
                 End If
             End If
@@ -1339,9 +1339,8 @@ Public Class BFR
         FI = New FileInfo(s)
         I = 1
         E = FI.Extension
-        ' Cuts at the last occurrence of the extension text, compared case-sensitively. This
-        ' leaves the path without the extension.
-        s = s.Substring(0, InStrRev(s, E, , CompareMethod.Binary) - 1)
+        ' Cuts the extension off the end. This leaves the path without the extension.
+        s = s.Substring(0, s.Length - E.Length)
         ' test s - and increment as usual
         If FI.Exists Then
             Dim X As Regex
