@@ -137,7 +137,7 @@ Public Class BFR
 #End Region
 
 #Region "List Management Routines"
-    Private Sub lstFile_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstFile_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstFile.SelectedIndexChanged
         txtSelected.Text = lstFile.SelectedItems.Count.ToString()
     End Sub
     ''' <summary>
@@ -1098,6 +1098,13 @@ Public Class BFR
         lstRenameTo.Items.Clear()
 
     End Sub
+    ''' <summary>
+    ''' Picking another rule clears the preview and enables Apply To, which the date rule disables.
+    ''' </summary>
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        SelectRule(TabControl1.SelectedTab.Name)
+        grpApply.Enabled = True
+    End Sub
     Private Function GetCheckState() As Integer
         'returns 0 for root only
         'returns 1 for extension only
@@ -1309,9 +1316,11 @@ Public Class BFR
         Next
     End Sub
     ''' <summary>
-    ''' Relies on ComboBox1 index i matching FILES_0 index i.
+    ''' Relies on ComboBox1 index i matching FILES_0 index i. Removing the selected entry leaves no
+    ''' selection (-1), and there is nothing to load.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If ComboBox1.SelectedIndex < 0 Then Exit Sub
         txtRegEx.Text = FILES_0(ComboBox1.SelectedIndex)
     End Sub
     ''' <summary>
@@ -1320,6 +1329,7 @@ Public Class BFR
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         Dim idx As Integer
         idx = ComboBox2.SelectedIndex
+        If idx < 0 Then Exit Sub
         RegexBox1.Text = NAMES_0(idx)
         RegexBox2.Text = NAMES_1(idx)
     End Sub
@@ -1504,12 +1514,12 @@ Public Class BFR
         Else
             If RegexBox1.Text = "" AndAlso RegexBox2.Text = "" AndAlso MsgBox("Delete this expression from the list?", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes AndAlso ComboBox2.FindStringExact(txtNewName.Text) >= 0 Then
                 idx = ComboBox2.FindStringExact(txtNewName.Text)
-                ComboBox2.Items.RemoveAt(idx)
                 ' The same index is removed from all three collections and from ComboBox2, which
                 ' keeps them aligned.
                 NAMES_0.RemoveAt(idx)
                 NAMES_1.RemoveAt(idx)
                 NAMES_2.RemoveAt(idx)
+                ComboBox2.Items.RemoveAt(idx)
                 txtNewName.Text = ""
             Else
 
@@ -1532,9 +1542,9 @@ Public Class BFR
         Else
             If txtRegEx.Text = "" AndAlso MsgBox("Delete this File Selection expression from the list?", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes AndAlso ComboBox1.FindStringExact(txtNewFile.Text) <> -1 Then
                 idx = ComboBox1.FindStringExact(txtNewFile.Text)
-                ComboBox1.Items.RemoveAt(idx)
                 FILES_0.RemoveAt(idx)
                 FILES_1.RemoveAt(idx)
+                ComboBox1.Items.RemoveAt(idx)
                 txtNewFile.Text = ""
             Else
 
@@ -1654,6 +1664,7 @@ Public Class BFR
 
             If ComboBox3.FindStringExact(txtDateFormat.Text) >= 0 Then
                 If MsgBox("Delete this date format from the list?", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
+                    DATES_0.RemoveAt(ComboBox3.FindStringExact(txtDateFormat.Text))
                     ComboBox3.Items.RemoveAt(ComboBox3.FindStringExact(txtDateFormat.Text))
                     txtDateFormat.Text = ""
                 End If
@@ -1666,6 +1677,7 @@ Public Class BFR
         End If
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
+        If ComboBox3.SelectedIndex < 0 Then Exit Sub
         txtDateFormat.Text = ComboBox3.Items.Item(ComboBox3.SelectedIndex).ToString
     End Sub
 #End Region

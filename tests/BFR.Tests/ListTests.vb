@@ -53,6 +53,19 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub SelectedCountFollowsSelection()
+        Dim F As BFR.BFR = Open(NewFolder("a.txt", "b.txt", "c.txt"))
+        Assert.Equal("3", F.txtSelected.Text)
+        F.btnUntagAll.PerformClick()
+        Assert.Equal("0", F.txtSelected.Text)
+        F.lstFile.Items(1).Selected = True
+        Assert.Equal("1", F.txtSelected.Text)
+        F.lstFile.Items(2).Selected = True
+        Assert.Equal("2", F.txtSelected.Text)
+        F.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub DroppedFilesReplaceListAndSetFolder()
         Dim D As String = NewFolder("x.txt", "y.txt")
         Dim F As BFR.BFR = Open(NewFolder("old.txt"))

@@ -245,6 +245,11 @@ Public Class RuleTests
         Assert.Equal("a.txt>010101-000000.txt|b.jpg>210304-050607.jpg", Preview(F))
         F.txtDateFormat.Text = ""
         Assert.Equal("Select a date format from the list or enter a date format in the text box.", Build(F, 10))
+
+        ' Another rule clears the preview and gives Apply To back.
+        F.TabControl1.SelectedIndex = 11
+        Assert.True(F.grpApply.Enabled)
+        Assert.Equal("", Preview(F))
         F.Dispose()
     End Sub
 
