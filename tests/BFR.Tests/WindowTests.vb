@@ -1,4 +1,4 @@
-''' <summary>JOBS 1-4: the main window's start, welcome text, kept settings and About box.</summary>
+''' <summary>JOBS 1-5: the main window's start, welcome text, kept settings, About box and help.</summary>
 Public Class WindowTests
 
     <Fact>
@@ -59,6 +59,24 @@ Public Class WindowTests
         Assert.StartsWith("Version 1.0", About.lblVersion.Text)
         Assert.False(About.Visible)
         Assert.True(F.Visible)
+        F.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub HelpHandsTheCompiledHelpFileToTheViewer()
+        Dim Said As String = Path.Combine(NewFolder(), "said")
+        Dim Viewer As String = Path.Combine(NewFolder(), "viewer")
+        File.WriteAllText(Viewer, "#!/bin/sh" & vbLf & "echo ""$@"" > " & Said & ".new && mv " & Said & ".new " & Said & vbLf)
+        Process.Start("chmod", "+x " & Viewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Viewer)
+        Dim F As BFR.BFR = Open()
+        F.cmdHelp.PerformClick()
+        For I As Integer = 1 To 100
+            If File.Exists(Said) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("BFRHelp.chm", File.ReadAllText(Said).Trim())
+        Assert.Equal("ITSF", System.Text.Encoding.ASCII.GetString(File.ReadAllBytes("BFRHelp.chm"), 0, 4))
         F.Dispose()
     End Sub
 End Class
