@@ -65,8 +65,8 @@ Public Class BFR
     End Sub
     ''' <summary>
     ''' Saved lists are read first, and the Init routines fill in defaults only when no saved list
-    ''' exists. Each combo box is then filled in collection order. The SelectedIndexChanged handlers
-    ''' rely on combo index i matching collection index i.
+    ''' exists, or for the dates, when it is empty. Each combo box is then filled in collection
+    ''' order. The SelectedIndexChanged handlers rely on combo index i matching collection index i.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim S0, S1, S3 As String
@@ -213,15 +213,21 @@ Public Class BFR
                 Return
             End Try
         Else
-            For Each P In Directory.GetFiles(txtDirN.Text, txtFile.Text)
-                FI = New FileInfo(P)
-                If ((FI.Attributes And FileAttributes.Hidden) Or (FI.Attributes And FileAttributes.System)) = 0 Then
-                    FS(0) = FI.Name
-                    FS(1) = Format(FI.CreationTime, "G")
-                    FS(2) = Format(FI.Length, "###,###,###,##0")
-                    lstFile.Items.Add(New ListViewItem(FS))
-                End If
-            Next
+            Try
+                For Each P In Directory.GetFiles(txtDirN.Text, txtFile.Text)
+                    FI = New FileInfo(P)
+                    If ((FI.Attributes And FileAttributes.Hidden) Or (FI.Attributes And FileAttributes.System)) = 0 Then
+                        FS(0) = FI.Name
+                        FS(1) = Format(FI.CreationTime, "G")
+                        FS(2) = Format(FI.Length, "###,###,###,##0")
+                        lstFile.Items.Add(New ListViewItem(FS))
+                    End If
+                Next
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "File List Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                lstFile.EndUpdate()
+                Return
+            End Try
         End If
         lstFile.Focus()
         lstFile.EndUpdate()
@@ -792,8 +798,8 @@ Public Class BFR
                     txtRanRoot.Select()
                     Exit Sub
                 End If
-
-            ElseIf Rt = 1 Or Rt = 2 Then
+            End If
+            If Rt = 1 Or Rt = 2 Then
 
                 If Val(txtRanExtn.Text) < 1 And optRanExtn.Checked = False Then
                     St = """Extension"" Size cannot be zero or negative."
@@ -1067,30 +1073,34 @@ Public Class BFR
             SP = RegexBox1.Text
             CapX = RegexBox2.Text
 
-            For I = 0 To lstFile.SelectedItems.Count - 1
+            Try
+                For I = 0 To lstFile.SelectedItems.Count - 1
 
-                FN = lstFile.SelectedItems.Item(I).SubItems(0).Text
-                St = Path.GetFileNameWithoutExtension(FN)
-                Se = Path.GetExtension(FN)
+                    FN = lstFile.SelectedItems.Item(I).SubItems(0).Text
+                    St = Path.GetFileNameWithoutExtension(FN)
+                    Se = Path.GetExtension(FN)
 
 
-                ' Do the replacement
-                If Ja = 0 Then St = Regex.Replace(St, SP, CapX)
-                If Ja = 1 Then Se = Regex.Replace(Se, SP, CapX)
-                If Ja = 2 Then
-                    St = FN
-                    Se = ""
-                    St = Regex.Replace(St, SP, CapX)
-                End If
+                    ' Do the replacement
+                    If Ja = 0 Then St = Regex.Replace(St, SP, CapX)
+                    If Ja = 1 Then Se = Regex.Replace(Se, SP, CapX)
+                    If Ja = 2 Then
+                        St = FN
+                        Se = ""
+                        St = Regex.Replace(St, SP, CapX)
+                    End If
 
-                St = St & Se
+                    St = St & Se
 
-                ' If no change, don't display
-                If St <> Se And St <> FN Then
-                    lstRenameFr.Items.Add(FN)
-                    lstRenameTo.Items.Add(St)
-                End If
-            Next
+                    ' If no change, don't display
+                    If St <> Se And St <> FN Then
+                        lstRenameFr.Items.Add(FN)
+                        lstRenameTo.Items.Add(St)
+                    End If
+                Next
+            Catch ex As ArgumentException
+                MessageBox.Show("Error in regular expression. Please review and adjust", "Regular Expression Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
         End If
     End Sub
     Private Sub SelectRule(ByVal ctrl As String)
@@ -1261,7 +1271,7 @@ Public Class BFR
         frm.Dispose()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        End
+        Me.Close()
     End Sub
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
         Dim HelpNav As HelpNavigator = HelpNavigator.Topic
@@ -1466,7 +1476,7 @@ Public Class BFR
             FILES_0.Add(".*\..*")
             FILES_1.Add("Has extension")
 
-            FILES_0.Add("[.-\.]+")
+            FILES_0.Add("\A[^.]+\Z")
             FILES_1.Add("Has no extension")
 
             FILES_0.Add(".+\.[0-9]+\Z")
@@ -1478,7 +1488,7 @@ Public Class BFR
         End If
     End Sub
     Private Sub DatesInit()
-        If DATES_0 Is Nothing Then
+        If DATES_0 Is Nothing OrElse DATES_0.Count = 0 Then
             DATES_0 = New StringCollection
 
             ' These are custom DateTime formats. MM is month, mm is minute, HH is the 24-hour
@@ -1566,8 +1576,8 @@ Public Class BFR
         End If
     End Sub
     ''' <summary>
-    ''' Replaces the list with the dropped files, skipping hidden and system files as List_Refresh
-    ''' does.
+    ''' Replaces the list with the dropped files, skipping folders, and hidden and system files as
+    ''' List_Refresh does.
     ''' </summary>
     Private Sub lstFile_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFile.DragDrop
         Dim FX(3) As String
@@ -1590,7 +1600,7 @@ Public Class BFR
             For N = 0 To AR.Length - 1
 
                 FI = New FileInfo(AR(N))
-                If ((FI.Attributes And FileAttributes.Hidden) Or (FI.Attributes And FileAttributes.System)) = 0 Then
+                If ((FI.Attributes And FileAttributes.Hidden) Or (FI.Attributes And FileAttributes.System) Or (FI.Attributes And FileAttributes.Directory)) = 0 Then
                     FX(0) = FI.Name
                     FX(1) = Format(FI.CreationTime, "G")
                     FX(2) = Format(FI.Length, "###,###,###,##0")

@@ -74,6 +74,19 @@ Public Class ExpressionTests
         F.Show()
         Assert.Equal(-1, F.ComboBox3.FindStringExact("yyyyMMdd"))
         Assert.Equal("dd.MM.yy", F.ComboBox3.Items(F.ComboBox3.Items.Count - 1))
+
+        ' With every format removed, the next start still has formats and accepts drops.
+        F.TabControl1.SelectedIndex = 10
+        While F.ComboBox3.Items.Count > 0
+            F.ComboBox3.SelectedIndex = 0
+            Answer("Yes", Sub() F.cmdSaveDate.PerformClick())
+        End While
+        F.Close()
+        BFR.My.MySettings.Default.Reload()
+        F = New BFR.BFR()
+        F.Show()
+        Assert.Equal("yyMMdd", F.txtDateFormat.Text)
+        Assert.True(F.lstFile.AllowDrop)
         F.Dispose()
     End Sub
 End Class

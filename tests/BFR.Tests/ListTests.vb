@@ -22,12 +22,15 @@ Public Class ListTests
         F.btnRefresh.PerformClick()
         Assert.Equal("a.txt", Listed(F))
         Assert.Equal("1", F.txtCount.Text)
+        F.txtDirN.Text = Path.Combine(D, "gone")
+        Assert.NotNull(Answer("OK", Sub() F.btnRefresh.PerformClick()))
+        Assert.Equal("", Listed(F))
         F.Dispose()
     End Sub
 
     <Fact>
     Public Sub RefreshByRegularExpression()
-        Dim D As String = NewFolder("a1.txt", "B2.txt", "c.txt")
+        Dim D As String = NewFolder("a1.txt", "B2.txt", "c.txt", "d")
         Dim F As BFR.BFR = Open()
         F.txtDirN.Text = D
         F.chkRegEx.Checked = True
@@ -35,6 +38,9 @@ Public Class ListTests
         F.btnRefresh.PerformClick()
         Assert.Equal("a1.txt|B2.txt", Listed(F))
         Assert.Equal("2", F.txtCount.Text)
+        F.ComboBox1.SelectedIndex = 5
+        F.btnRefresh.PerformClick()
+        Assert.Equal("d", Listed(F))
         F.Dispose()
     End Sub
 
@@ -69,7 +75,8 @@ Public Class ListTests
     Public Sub DroppedFilesReplaceListAndSetFolder()
         Dim D As String = NewFolder("x.txt", "y.txt")
         Dim F As BFR.BFR = Open(NewFolder("old.txt"))
-        Dim Data As New DataObject(DataFormats.FileDrop, {Path.Combine(D, "y.txt"), Path.Combine(D, "x.txt")})
+        Directory.CreateDirectory(Path.Combine(D, "sub"))
+        Dim Data As New DataObject(DataFormats.FileDrop, {Path.Combine(D, "y.txt"), Path.Combine(D, "sub"), Path.Combine(D, "x.txt")})
         Raise(F.lstFile, "OnDragDrop", New DragEventArgs(Data, 0, 0, 0, DragDropEffects.Link, DragDropEffects.None))
         Assert.Equal("x.txt|y.txt", Listed(F))
         Assert.Equal(D, F.txtDirN.Text)

@@ -276,6 +276,8 @@ Public Class RuleTests
         F.RegexBox1.Text = "t$"
         Build(F, 12)
         Assert.Equal("123abc.txt>123abc.tx|abc.txt>abc.tx", Preview(F))
+        F.RegexBox1.Text = "(["
+        Assert.StartsWith("Error in regular expression", Build(F, 12))
         F.Dispose()
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class WindowTests
         F.TabControl1.SelectedIndex = 10
         F.txtDateFormat.Text = "yyyy-MM"
         F.cmdSaveDate.PerformClick()
-        F.Close()
+        F.cmdExit.PerformClick()
 
         ' Reload reads the saved file again, as the next start does.
         BFR.My.MySettings.Default.Reload()
