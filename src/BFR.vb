@@ -68,7 +68,7 @@ Public Class BFR
     ''' exists, or for the dates, when it is empty. Each combo box is then filled in collection
     ''' order. The SelectedIndexChanged handlers rely on combo index i matching collection index i.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BFR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim S0, S1, S3 As String
 
         ' Seeds Rnd from the system timer so Randomise gives a different sequence on each run.

@@ -2,7 +2,7 @@ Namespace My
 
     ''' <summary>
     ''' The user-scoped settings that the main window binds to (FileMask, Folder, FormLocn) and
-    ''' the expression lists that Form1_Load reads and BFR_FormClosing saves. The lists have no
+    ''' the expression lists that BFR_Load reads and BFR_FormClosing saves. The lists have no
     ''' default, so they are Nothing until first saved and the Init routines fill them.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings
