@@ -180,8 +180,6 @@ Public Class BFR
 
         lstFile.BeginUpdate()
 
-        txtDirN.Text = txtDirN.Text
-
         lstFile.Items.Clear()
         If chkRegEx.Checked Then
             Try
@@ -772,8 +770,7 @@ Public Class BFR
                         If txtSeqStub.Text <> "" Then NM = txtSeqStub.Text
 
                         If SUM > 0 Then
-                            Sz = ""
-                            Sz = Sz.PadRight(SUM, "0")
+                            Sz = "".PadRight(SUM, "0")
                             St = NM & "." & txtSeqExtn.Text & Format(EN, Sz)
                         Else
                             St = NM & "." & txtSeqExtn.Text & Trim(Str(EN))
@@ -1069,10 +1066,6 @@ Public Class BFR
 
             Ja = GetCheckState()
 
-
-            SP = RegexBox1.Text
-            CapX = RegexBox2.Text
-
             Try
                 For I = 0 To lstFile.SelectedItems.Count - 1
 
@@ -1082,12 +1075,12 @@ Public Class BFR
 
 
                     ' Do the replacement
-                    If Ja = 0 Then St = Regex.Replace(St, SP, CapX)
-                    If Ja = 1 Then Se = Regex.Replace(Se, SP, CapX)
+                    If Ja = 0 Then St = Regex.Replace(St, RegexBox1.Text, RegexBox2.Text)
+                    If Ja = 1 Then Se = Regex.Replace(Se, RegexBox1.Text, RegexBox2.Text)
                     If Ja = 2 Then
                         St = FN
                         Se = ""
-                        St = Regex.Replace(St, SP, CapX)
+                        St = Regex.Replace(St, RegexBox1.Text, RegexBox2.Text)
                     End If
 
                     St = St & Se
@@ -1274,7 +1267,6 @@ Public Class BFR
         Me.Close()
     End Sub
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Dim HelpNav As HelpNavigator = HelpNavigator.Topic
         Call Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
     End Sub
     ''' <summary>
