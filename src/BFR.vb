@@ -1165,8 +1165,8 @@ Public Class BFR
         Return S
     End Function
     ''' <summary>
-    ''' Each character is drawn from the 43 characters in RA. Int(Rnd() * 43) lies from 0 to 42
-    ''' because Rnd returns values below 1. Results are not compared with each other, so two files
+    ''' Each character is drawn from the 43 characters in RA. Int(Rnd() * RA.Length) lies from 0 to
+    ''' 42 because Rnd returns values below 1. Results are not compared with each other, so two files
     ''' can get the same name; cmdRename then meets that clash like any other failed move.
     ''' </summary>
     Private Function Randomise(ByVal L As Integer) As String
@@ -1179,7 +1179,7 @@ Public Class BFR
         End If
         S = ""
         For I = 1 To L
-            S = S & RA.Substring(Int(Rnd() * 43), 1)
+            S = S & RA.Substring(Int(Rnd() * RA.Length), 1)
         Next
         Return S
     End Function
