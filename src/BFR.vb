@@ -247,7 +247,7 @@ Public Class BFR
         Dim NM, FN, St, Se As String
         Dim SQ As Integer
         Dim EN As Long
-        Dim Sz, EXT, SP, PC As String
+        Dim Sz, Folder, SP, PC As String
         Dim Rt As Integer
         Dim DT As DateTime
         Dim X As Integer
@@ -967,13 +967,13 @@ Public Class BFR
             lstRenameFr.Items.Clear()
             lstRenameTo.Items.Clear()
 
-            EXT = txtDirN.Text
+            Folder = txtDirN.Text
             ' Remove a doubled backslash from the path
-            EN = EXT.IndexOf("\\")
+            EN = Folder.IndexOf("\\")
             ' EN > 0 leaves a doubled backslash at index 0, as in a UNC path. Only the first later
             ' pair is collapsed, so "C:\\dir" becomes "C:\dir".
             If EN > 0 Then
-                EXT = EXT.Substring(0, EN) & EXT.Substring(EN + 1)
+                Folder = Folder.Substring(0, EN) & Folder.Substring(EN + 1)
             End If
 
 
@@ -985,7 +985,7 @@ Public Class BFR
                 St = System.IO.Path.GetFileNameWithoutExtension(FN)
                 Se = System.IO.Path.GetExtension(FN)
 
-                SP = System.IO.Path.Combine(EXT, FN)
+                SP = System.IO.Path.Combine(Folder, FN)
 
                 ' Now get the appropriate date - created, accessed, written or taken
                 If List2.SelectedIndex = 0 Then
