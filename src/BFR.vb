@@ -21,21 +21,21 @@ Public Class BFR
 
 #Region "Declarations"
     ' Collections for Regex search/replace expressions
-    Private NAMES_0 As StringCollection ' Search expression
     ''' <summary>
     ''' NAMES_0, NAMES_1 and NAMES_2 are parallel: entry i of each belongs to one expression, and
     ''' ComboBox2 lists NAMES_2 in the same order. Every add or removal must touch all three, and
     ''' the combo box, together.
     ''' </summary>
+    Private NAMES_0 As StringCollection ' Search expression
     Private NAMES_1 As StringCollection ' Replace expression
     Private NAMES_2 As StringCollection ' Description
 
     ' Collections for Regex search file expressions
-    Private FILES_0 As StringCollection ' Search expression
     ''' <summary>
     ''' FILES_0 and FILES_1 are parallel in the same way, and ComboBox1 lists FILES_1 in the same
     ''' order.
     ''' </summary>
+    Private FILES_0 As StringCollection ' Search expression
     Private FILES_1 As StringCollection ' Description
 
     ' Collection of date formats
